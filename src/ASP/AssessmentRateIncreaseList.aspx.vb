@@ -844,6 +844,7 @@ Public Class passessment_assessmentrateincreaselist_aspx
         ' Fifteen rows per page. With NumericFirstLast paging, 40 rows give three pages: 15, 15
         ' and 10.
         target.PageSize = 15
+        target.AllowPaging = True
         ' Only the twelve template columns added below appear. Columns are not created from the
         ' fields of the data source.
         target.AutoGenerateColumns = False
