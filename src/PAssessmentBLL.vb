@@ -7,6 +7,7 @@ Namespace Cylaza.Mediware.CAS.Domain
     ''' "CAS" connection string in web.config.
     ''' </summary>
     Public Class PAssessmentBLL
+        Private ReadOnly ConnectionString As String = ConfigurationManager.ConnectionStrings("CAS").ConnectionString
 
         ''' <summary>
         ''' Returns the final (latest) assessment of each admission of HoCode that is not yet
@@ -14,7 +15,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' </summary>
         Public Function GetFinalAssessmentOfInPatients(ByVal PtNo As String, ByVal HoCode As String, ByVal IpNo As String) As DataTable
             Dim dtData As New DataTable
-            Using con As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("CAS").ConnectionString)
+            Using con As New NpgsqlConnection(ConnectionString)
                 Using da As New NpgsqlDataAdapter("SELECT DISTINCT ON (ad.ip_no) pa.pan_code, ad.pt_no, ad.ip_no, pa.pad_asmtdate, pa.pac_assessmentpending, " &
                         "pa.pac_paycash, pt.ptc_ptname, pa.pan_estamount, pa.pan_total, pa.pan_pnroomdays, rc.rcc_desc, pa.pan_approvalamt " &
                         "FROM ip_admission ad JOIN pan_assessment pa ON pa.ip_no = ad.ip_no JOIN ptc_patient pt ON pt.pt_no = ad.pt_no " &
@@ -35,7 +36,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' including the day of UptoDate, 0 where there are none.
         ''' </summary>
         Public Function GetApproxAmountUptoDate(ByVal IpNo As String, ByVal UptoDate As Date, ByVal HoCode As String) As Decimal
-            Using con As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("CAS").ConnectionString)
+            Using con As New NpgsqlConnection(ConnectionString)
                 Using cmd As New NpgsqlCommand("SELECT COALESCE(SUM(ch.amount), 0) FROM ip_charge ch JOIN ip_admission ad ON ad.ip_no = ch.ip_no " &
                         "WHERE ch.ip_no = @IpNo AND ad.ho_code = @HoCode AND ch.charge_date <= @UptoDate", con)
                     cmd.Parameters.AddWithValue("IpNo", IpNo)
