@@ -120,8 +120,8 @@ Public Class passessment_assessmentrateincreaselist_aspx
         ' position:absolute takes the note out of the normal flow. The print button that follows
         ' is placed without regard to it.
         CType(target, IAttributeAccessor).SetAttribute("Style", "margin-left: 5%; float: left;position:absolute; color: rgb(33, 50, 169);" & vbCrLf & "                        font-size: 12px; font-weight: bold;")
-        ' The label's text is fixed and is not data-bound. It shows the same note for both cash
-        ' and credit/insurance lists.
+        ' The label starts with the cash list's note; the radios' handlers set the note of the
+        ' list they show.
         target.Text = "Based on probable amount in hospital by doctor"
         Return target
     End Function
@@ -188,7 +188,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control12(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Sl_No is read from each data row. Numbering comes from the data source, not from the
         ' grid's row index.
         target.Text = Convert.ToString(Me.Eval("Sl_No"), CultureInfo.CurrentCulture)
@@ -226,7 +225,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control15(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Eval needs a current data item. The check leaves the label text untouched when the label
         ' binds outside a data row.
         If Me.Page.GetDataItem() IsNot Nothing Then
@@ -279,7 +277,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control18(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = Convert.ToString(Me.Eval("PT_NO"), CultureInfo.CurrentCulture)
         End If
@@ -326,7 +323,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control21(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = Convert.ToString(Me.Eval("IP_NO"), CultureInfo.CurrentCulture)
         End If
@@ -373,7 +369,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control24(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Each row must carry a PAD_ASMTDATE that converts to a date. CDate fails on DBNull or on
         ' text that is not a date. The value is passed on with the format "dd/MM/yyyy", so 5 March
         ' reads as day first.
@@ -392,7 +387,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control25(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             ' The assessment code travels with each row in a hidden input. Its value posts back
             ' with the form, so the code can be read from the row on postback.
@@ -450,7 +444,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control28(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = Convert.ToString(Me.Eval("RCC_DESC"), CultureInfo.CurrentCulture)
         End If
@@ -497,7 +490,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control31(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = Convert.ToString(Me.Eval("AssStatDesc"), CultureInfo.CurrentCulture)
         End If
@@ -544,7 +536,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control34(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             ' Amounts are converted with CurrentCulture. Under a culture with a comma decimal
             ' separator, 1234.5 shows as "1234,5" and the same value shows as "1234.5" elsewhere.
@@ -600,7 +591,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control37(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = Convert.ToString(Me.Eval("ApprAmt"), CultureInfo.CurrentCulture)
         End If
@@ -649,7 +639,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control40(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = Convert.ToString(Me.Eval("PAN_ESTAMOUNT"), CultureInfo.CurrentCulture)
         End If
@@ -698,7 +687,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control43(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             ' Cur_AprAmt appears under "Current Approximate Amt". Approved and estimated amounts
             ' come from ApprAmt and PAN_ESTAMOUNT, and all three sit side by side for comparison.
@@ -758,7 +746,6 @@ Public Class passessment_assessmentrateincreaselist_aspx
 
     Public Sub __DataBinding__control46(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As ImageButton = CType(sender, ImageButton)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             ' The row's assessment code becomes the command argument. The RowCommand handler
             ' receives it in e.CommandArgument without needing to look up the row.
