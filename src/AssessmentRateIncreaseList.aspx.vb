@@ -108,9 +108,8 @@ Partial Public Class PAssessment_AssessmentRateIncreaseList
                         ' so non-cash patients with no approval never appear.
                         _ApprAmt = IIf(IsDBNull(_Data.Item("PAN_APPROVALAMT")), 0, _Data.Item("PAN_APPROVALAMT"))
                         Dim _Amount As Long = _PassessBLL.GetApproxAmountUptoDate(_Data.Item("IP_NO").ToString.Trim, Date.Now, Session("HoCode"))
-                        Dim _ApprStatus As Integer = If(_ApprAmt > 0 AndAlso _ApprAmt < _Amount, 1, 0)
                         ' Any PAC_PAYCASH value other than "Y" counts as corporate or insurance.
-                        If _ApprStatus <> 0 And _Data.Item("PAC_PAYCASH") <> "Y" Then
+                        If (_ApprAmt > 0 AndAlso _ApprAmt < _Amount) And _Data.Item("PAC_PAYCASH") <> "Y" Then
                             _Cnt = _Cnt + 1
                             Dim _NewRow As DataRow = dtGridData.NewRow
                             _NewRow.Item("Sl_No") = _Cnt
